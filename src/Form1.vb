@@ -358,7 +358,7 @@ Public Class Form1
                 intStart = InStr(strJumpText, ":")
 
                 If CBool(intStart) Then 'a timecode was entered
-                    strJumpText = Trim(Microsoft.VisualBasic.Left(strJumpText, intStart - 1))
+                    dblTimeInSeconds = Trim(Microsoft.VisualBasic.Left(strJumpText, intStart - 1))
 
                 Else 'minutes was entered
                     ' The value is read as minutes and multiplied by 60 below. For example, 2.5
