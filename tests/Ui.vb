@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -15,6 +13,7 @@ Friend Class Ui
     Friend Form As Form1
     Friend ReadOnly Messages As New List(Of String)
     Private ReadOnly replies As New Queue(Of Object)
+    Private ReadOnly answered As New HashSet(Of Form)
     Private WithEvents Answerer As New Timer With {.Interval = 50}
     Private WithEvents Starter As New Timer With {.Interval = 50}
     Private ReadOnly body As Action(Of Ui)
@@ -23,6 +22,7 @@ Friend Class Ui
     Shared Sub New()
         ' Form1 reads its settings folder from the application-data folder, which Mono takes from here.
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Folder)
+        Directory.CreateDirectory(Folder)
     End Sub
 
     Private Sub New(body As Action(Of Ui))
@@ -66,25 +66,30 @@ Friend Class Ui
     End Sub
 
     Private Sub Answerer_Tick(sender As Object, e As EventArgs) Handles Answerer.Tick
+        ' A box stays visible a moment after its answer: each is answered once.
         For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) Not TypeOf f Is Form1 AndAlso f.Visible).ToList()
+            If Not answered.Add(box) Then Continue For
             Dim text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Messages.Add(If(text Is Nothing, box.Text, CStr(text.GetValue(box))))
             Dim reply = If(replies.Count > 0, replies.Dequeue(), DialogResult.No)
-            If TypeOf reply Is String Then 'a file name for the open dialog, typed in and opened
-                FieldOf(Of ComboBox)(Form.OpenFileDialog1, "fileNameComboBox").Text = reply
-                FieldOf(Of Button)(Form.OpenFileDialog1, "openSaveButton").PerformClick()
-            Else
+            If text IsNot Nothing Then
                 box.DialogResult = reply
+            ElseIf TypeOf reply Is String Then 'the open dialog: the name typed in, then Open
+                FieldOf(Of ComboBox)(GetType(FileDialog), Form.OpenFileDialog1, "fileNameComboBox").Text = reply
+                FieldOf(Of Button)(GetType(FileDialog), Form.OpenFileDialog1, "openSaveButton").PerformClick()
+            Else 'the font dialog
+                FieldOf(Of Button)(GetType(FontDialog), Form.FontDialog1, If(reply = DialogResult.OK, "okButton", "cancelButton")).PerformClick()
             End If
         Next
     End Sub
 
-    Private Shared Function FieldOf(Of T)(owner As Object, name As String) As T
-        Return owner.GetType().BaseType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
+    Private Shared Function FieldOf(Of T)(type As Type, owner As Object, name As String) As T
+        Return type.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
     End Function
 
     ''' <summary>Queues the replies to the next boxes: a DialogResult, or a file name for the open dialog.</summary>
     Sub Answer(ParamArray replies() As Object)
+        answered.Clear() 'the boxes answered so far have closed, and a dialog may be shown again
         For Each reply In replies
             Me.replies.Enqueue(reply)
         Next
@@ -101,7 +106,7 @@ Friend Class Ui
     End Sub
 
     Shared Sub Raise(control As Control, method As String, args As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {args})
+        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {args})
     End Sub
 
     Sub Open(file As String)
