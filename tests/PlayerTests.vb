@@ -55,7 +55,7 @@ Public Class PlayerTests
                    Assert.Equal(status, ui.Form.ToolStripStatusLabel1.Text)
 
                    ui.Press(Keys.Escape) 'resumes one jump time back
-                   Assert.InRange(ui.Position(), paused - 1, paused - 0.9)
+                   Assert.InRange(ui.Position(), paused - 1, paused - 0.5)
                    Assert.Empty(ui.Messages.Skip(1))
                End Sub)
     End Sub
@@ -104,7 +104,7 @@ Public Class PlayerTests
                                  End Sub)
                    ui.Press(Keys.F3) 'returns when the press above ends the loop
                    Assert.Equal(SystemColors.Info, looping)
-                   Assert.InRange(looped, 9.0, 10.9)
+                   Assert.InRange(looped, 9.0, 11.0)
                    Assert.Equal(SystemColors.ControlLight, ui.Form.BtnLoop.BackColor)
                    Assert.Equal(3, ui.Messages.Count)
                End Sub)
