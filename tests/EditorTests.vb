@@ -10,10 +10,7 @@ Public Class EditorTests
                    ui.Form.RtfEditor.Text = "Spoken words"
                    ui.Press(Keys.Control Or Keys.S)
                    Assert.Equal("Transcript saved", ui.Form.ToolStripStatusLabel1.Text)
-                   Using box As New RichTextBox
-                       box.LoadFile(Ui.Transcript(wav))
-                       Assert.Equal("Spoken words", box.Text.TrimEnd())
-                   End Using
+                   Assert.Equal("Spoken words", Ui.TranscriptText(wav))
                End Sub)
     End Sub
 
@@ -107,10 +104,7 @@ Public Class EditorTests
                    Assert.Equal({"WinScribe.INI=True", "Audio file=" & wav, "Backspace=3", "Expert Mode=False", "Font=", "Speed=5",
                                  "Timecode=" & timecode, "Transcript file=" & Ui.Transcript(wav), "Zoom Factor=1", "EOF=True"},
                                 File.ReadAllLines(Ui.IniFile))
-                   Using box As New RichTextBox
-                       box.LoadFile(Ui.Transcript(wav))
-                       Assert.Equal("Last words", box.Text.TrimEnd())
-                   End Using
+                   Assert.Equal("Last words", Ui.TranscriptText(wav))
                End Sub)
     End Sub
 

@@ -13,20 +13,14 @@ Public Class PlayerTests
                    Assert.Equal("00:00 - " & wav, ui.Form.ToolStripStatusLabel1.Text)
                    Assert.Equal("Click here to transcribe", ui.Form.RtfEditor.Text)
                    Assert.True(ui.Form.RtfEditor.Visible)
-                   Using box As New RichTextBox
-                       box.LoadFile(Ui.Transcript(wav))
-                       Assert.Equal("Click here to transcribe", box.Text.TrimEnd())
-                   End Using
+                   Assert.Equal("Click here to transcribe", Ui.TranscriptText(wav))
 
                    ui.Form.RtfEditor.Text = "First words"
                    ui.Answer(DialogResult.Yes) 'the save question for the open transcript comes first
                    ui.Open(mp3)
                    Assert.Equal(3, ui.Messages.Count)
                    Assert.Equal("Save the transcript file?", ui.Messages(1))
-                   Using box As New RichTextBox
-                       box.LoadFile(Ui.Transcript(wav))
-                       Assert.Equal("First words", box.Text.TrimEnd())
-                   End Using
+                   Assert.Equal("First words", Ui.TranscriptText(wav))
                    Assert.Equal("00:00 - " & mp3, ui.Form.ToolStripStatusLabel1.Text)
                    Assert.Equal("Earlier words", ui.Form.RtfEditor.Text.TrimEnd())
                    Assert.Equal(1.04, ui.Form.AxWindowsMediaPlayer1.Ctlcontrols.currentItem.duration, 2)

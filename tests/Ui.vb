@@ -166,4 +166,11 @@ Friend Class Ui
         Return Path.ChangeExtension(audioFile, ".transcript.rtf")
     End Function
 
+    Shared Function TranscriptText(audioFile As String) As String
+        Using box As New RichTextBox
+            box.LoadFile(Transcript(audioFile))
+            Return box.Text.TrimEnd()
+        End Using
+    End Function
+
 End Class
