@@ -108,15 +108,16 @@ Public Class PlayerTests
     Sub SpeedSetsTheRateAndResetRestoresTheDefaults()
         Ui.Run(Sub(ui)
                    Dim settings = ui.Form.AxWindowsMediaPlayer1.settings
-                   ui.Form.TrkPlaybackSpeed.Value = 3
-                   Ui.Raise(ui.Form.TrkPlaybackSpeed, "OnScroll", EventArgs.Empty)
+                   Dim slide = Sub(position As Integer) 'as a user drags the slider
+                                   ui.Form.TrkPlaybackSpeed.Value = position
+                                   Ui.Raise(ui.Form.TrkPlaybackSpeed, "OnScroll", EventArgs.Empty)
+                               End Sub
+                   slide(3)
                    Assert.Equal(0.8, settings.rate)
-                   ui.Form.TrkPlaybackSpeed.Value = 5
-                   Ui.Raise(ui.Form.TrkPlaybackSpeed, "OnScroll", EventArgs.Empty)
+                   slide(5)
                    Assert.Equal(1.0, settings.rate)
 
-                   ui.Form.TrkPlaybackSpeed.Value = 9
-                   Ui.Raise(ui.Form.TrkPlaybackSpeed, "OnScroll", EventArgs.Empty)
+                   slide(9)
                    ui.Form.NumUDbackspaceTime.Value = 10
                    ui.Answer(DialogResult.Yes)
                    ui.Form.OnToolStripMenuItem.PerformClick()

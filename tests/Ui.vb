@@ -22,7 +22,7 @@ Friend Class Ui
     Shared Sub New()
         ' Form1 reads its settings folder from the application-data folder, which Mono takes from here.
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Folder)
-        Directory.CreateDirectory(Folder)
+        Directory.CreateDirectory(Path.GetDirectoryName(IniFile))
     End Sub
 
     Private Sub New(body As Action(Of Ui))
@@ -31,7 +31,6 @@ Friend Class Ui
 
     ''' <summary>Runs body against a new start of the program with the given winscribe.ini, or none.</summary>
     Shared Sub Run(body As Action(Of Ui), Optional ini As String = Nothing)
-        Directory.CreateDirectory(Path.GetDirectoryName(IniFile))
         If ini Is Nothing Then File.Delete(IniFile) Else File.WriteAllText(IniFile, ini)
         ' Form1 keeps its state in Shared fields: clear it, as a new process would have it.
         For Each name In {"strAudioFileName", "strTranscriptFileName", "strTimecode", "blnPlaying", "blnLoopOn", "blnExpertMode"}
