@@ -91,14 +91,14 @@ Public Class PlayerTests
                    ui.Form.NumUDbackspaceTime.Value = 1
                    ui.Form.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = 10
                    Dim looping As Color, looped As Double
-                   ui.After(500, Sub()
+                   ui.After(2500, Sub() 'past the first pass: plain playing would be at 12.5 s
                                      looping = ui.Form.BtnLoop.BackColor
                                      looped = ui.Position()
                                      ui.Press(Keys.F3)
                                  End Sub)
                    ui.Press(Keys.F3) 'returns when the press above ends the loop
                    Assert.Equal(SystemColors.Info, looping)
-                   Assert.InRange(looped, 9.0, 11.0)
+                   Assert.InRange(looped, 9.0, 11.5) 'within the loop, with room for the moment before the jump back
                    Assert.Equal(SystemColors.ControlLight, ui.Form.BtnLoop.BackColor)
                    Assert.Equal(3, ui.Messages.Count)
                End Sub)
