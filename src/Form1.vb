@@ -357,14 +357,18 @@ Public Class Form1
                 strJumpText = TxtJumpTo.Text
                 intStart = InStr(strJumpText, ":")
 
-                If CBool(intStart) Then 'a timecode was entered
-                    dblTimeInSeconds = Trim(Microsoft.VisualBasic.Left(strJumpText, intStart - 1))
+                Try
+                    If CBool(intStart) Then 'a timecode was entered
+                        dblTimeInSeconds = Trim(Microsoft.VisualBasic.Left(strJumpText, intStart - 1))
 
-                Else 'minutes was entered
-                    ' The value is read as minutes and multiplied by 60 below. For example, 2.5
-                    ' jumps to 150 s.
-                    dblTimeInSeconds = Trim(strJumpText)
-                End If
+                    Else 'minutes was entered
+                        ' The value is read as minutes and multiplied by 60 below. For example, 2.5
+                        ' jumps to 150 s.
+                        dblTimeInSeconds = Trim(strJumpText)
+                    End If
+                Catch ex As Exception 'not a number: it beeps below, as a time out of range does
+                    dblTimeInSeconds = -1
+                End Try
 
                 Select Case dblTimeInSeconds
                     Case < 0

@@ -159,6 +159,7 @@ Public Class PlayerTests
                    Assert.InRange(ui.Position(), 120.0, 121.0)
                    ui.JumpTo("-1")
                    ui.JumpTo("4")
+                   ui.JumpTo("one")
                    Assert.InRange(ui.Position(), 120.0, 121.0)
 
                    ui.Press(Keys.Escape)
