@@ -313,7 +313,8 @@ Public Class Form1
                             Application.DoEvents()
                         End While
 
-                    Catch ex As Exception
+                    Catch ex As Exception 'the player failed, or is gone after Exit: the loop ends
+                        blnLoopOn = False
                     End Try
                 End While
                 BtnLoop.BackColor = SystemColors.ControlLight

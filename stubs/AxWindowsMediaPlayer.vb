@@ -18,8 +18,10 @@ Namespace AxWMPLib
             End Set
         End Property
 
+        ''' <summary>Like the ActiveX control, whose player is released on Dispose, it throws once disposed.</summary>
         Public ReadOnly Property Ctlcontrols As WMPLib.IWMPControls
             Get
+                If IsDisposed Then Throw New ObjectDisposedException(Name)
                 Return player
             End Get
         End Property

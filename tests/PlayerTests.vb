@@ -101,6 +101,13 @@ Public Class PlayerTests
                    Assert.InRange(looped, 9.0, 11.5) 'within the loop, with room for the moment before the jump back
                    Assert.Equal(SystemColors.ControlLight, ui.Form.BtnLoop.BackColor)
                    Assert.Equal(3, ui.Messages.Count)
+
+                   ui.After(1000, Sub()
+                                      ui.Answer(DialogResult.Yes, DialogResult.No)
+                                      ui.Press(Keys.Alt Or Keys.X)
+                                  End Sub)
+                   ui.Press(Keys.F3) 'Exit while looping ends the loop, and the program
+                   Assert.True(ui.Form.IsDisposed)
                End Sub)
     End Sub
 
