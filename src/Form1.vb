@@ -703,6 +703,8 @@ Public Class Form1
 
         Catch ex As Exception 'otherwise save an empty file
             Try
+                ' A transcript that is there but can't be loaded is reported, not saved over.
+                If System.IO.File.Exists(strTranscriptFileName) Then Throw ex
                 RtfEditor.SaveFile(strTranscriptFileName)
 
             Catch ex2 As Exception
