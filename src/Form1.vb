@@ -565,7 +565,6 @@ Public Class Form1
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         'Update status
         Dim m As WMPLib.IWMPControls3 = AxWindowsMediaPlayer1.Ctlcontrols
-        m.currentPositionTimecode = "[00000]01:00:30.05"
         ' This value feeds both the status bar and Ctrl+M.
         strTimecode = m.currentPositionString
 

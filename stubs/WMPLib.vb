@@ -19,7 +19,6 @@ Namespace WMPLib
 
     Public Interface IWMPControls3
         Inherits IWMPControls
-        WriteOnly Property currentPositionTimecode As String
     End Interface
 
     Public Interface IWMPSettings
@@ -116,13 +115,6 @@ Namespace WMPLib
                 Dim intSeconds = CInt(Math.Floor(currentPosition))
                 Return String.Format("{0:00}:{1:00}", intSeconds \ 60, intSeconds Mod 60)
             End Get
-        End Property
-
-        ''' <summary>SMPTE time code applies only to media that carry it; audio files carry none, so the
-        ''' position stays where it is.</summary>
-        Public WriteOnly Property currentPositionTimecode As String Implements IWMPControls3.currentPositionTimecode
-            Set(value As String)
-            End Set
         End Property
 
         ''' <summary>Playback speed; a change while playing goes on from the current position.</summary>
