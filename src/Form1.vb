@@ -564,12 +564,11 @@ Public Class Form1
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         'Update status
-        Dim m As WMPLib.IWMPControls3 = AxWindowsMediaPlayer1.Ctlcontrols
         ' This value feeds both the status bar and Ctrl+M.
-        strTimecode = m.currentPositionString
+        strTimecode = AxWindowsMediaPlayer1.Ctlcontrols.currentPositionString
 
         ' The progress bar is only touched once the player reports a position.
-        If Len(m.currentPositionString) Then
+        If Len(AxWindowsMediaPlayer1.Ctlcontrols.currentPositionString) Then
             ToolStripStatusLabel1.Text = strTimecode & " - " & strAudioFileName
             ' The progress bar takes whole numbers, so the duration and position are rounded to
             ' seconds. For example, 125.6 s gives a Maximum of 126.

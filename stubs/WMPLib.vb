@@ -17,17 +17,13 @@ Namespace WMPLib
         ReadOnly Property currentPositionString As String
     End Interface
 
-    Public Interface IWMPControls3
-        Inherits IWMPControls
-    End Interface
-
     Public Interface IWMPSettings
         Property rate As Double
         Property volume As Integer
     End Interface
 
     Friend Class Player
-        Implements IWMPControls3, IWMPSettings, IWMPMedia
+        Implements IWMPControls, IWMPSettings, IWMPMedia
 
         Private ReadOnly clock As New Stopwatch
         Private dblStartPosition, dblDuration As Double
