@@ -278,7 +278,6 @@ Public Class Form1
     ''' plays about 28 to 31.
     ''' </summary>
     Private Sub BtnLoop_Click(sender As Object, e As EventArgs) Handles BtnLoop.Click
-        Dim blnLoopCheck As Boolean = True
         ' The start position is read before OpenAudioFile, so it is the position of the file
         ' already playing.
         Dim dblLoopStart As Double = AxWindowsMediaPlayer1.Ctlcontrols.currentPosition
@@ -286,7 +285,7 @@ Public Class Form1
         OpenAudioFile() 'check to see if a file is open
 
         Select Case blnPlaying
-            Case blnLoopCheck
+            Case True
                 If dblLoopStart < NumUDbackspaceTime.Value Then
                     AxWindowsMediaPlayer1.Ctlcontrols.stop()
                     If blnExpertMode Then
