@@ -459,11 +459,9 @@ Public Class Form1
     Private Sub RtfEditorSetFontBold()
         Try 'toggle the Bold setting for the selected text or next entries
 
-            Dim currentFont As Font
             ' SelectionFont is Nothing when the selection mixes fonts, and then nothing is
             ' changed.
             If Not RtfEditor.SelectionFont Is Nothing Then
-                currentFont = RtfEditor.SelectionFont
                 If Not RtfEditor.SelectionFont.Bold Then
                     ' Xor flips only Bold and keeps the other styles. For example, Bold+Italic
                     ' becomes Italic, and Italic becomes Bold+Italic.
@@ -486,9 +484,7 @@ Public Class Form1
     Private Sub RtfEditorSetFontItalic()
         Try 'toggle the Italic setting for the selected text or next entries
 
-            Dim currentFont As Font
             If Not RtfEditor.SelectionFont Is Nothing Then
-                currentFont = RtfEditor.SelectionFont
                 If Not RtfEditor.SelectionFont.Italic Then
                     RtfEditor.SelectionFont = New Font(RtfEditor.SelectionFont, RtfEditor.SelectionFont.Style Xor FontStyle.Italic)
                 Else
@@ -508,9 +504,7 @@ Public Class Form1
     Private Sub RtfEditorSetFontUnderline()
         Try 'toggle the Underline setting for the selected text or next entries
 
-            Dim currentFont As Font
             If Not RtfEditor.SelectionFont Is Nothing Then
-                currentFont = RtfEditor.SelectionFont
                 If Not RtfEditor.SelectionFont.Underline Then
                     RtfEditor.SelectionFont = New Font(RtfEditor.SelectionFont, RtfEditor.SelectionFont.Style Xor FontStyle.Underline)
                 Else
