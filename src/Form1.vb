@@ -14,11 +14,8 @@ Public Class Form1
     Private Shared strTimecode As String
     Private Shared blnPlaying, blnLoopOn As Boolean
     Private Shared dblPlayBackLocation As Double
-    Private Shared blnExpertMode, blnTemp As Boolean
-    Private Shared dblTemp As Double
+    Private Shared blnExpertMode As Boolean
     Private Shared intTemp As Integer
-    Private Shared lngTemp As Long
-    Private Shared sngTemp As Single
     Private Shared strTemp As String
 
     '----------------------------------------------------------------------------
