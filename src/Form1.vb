@@ -152,7 +152,7 @@ Public Class Form1
         If System.Deployment.Application.ApplicationDeployment.IsNetworkDeployed Then
             strTemp = System.Deployment.Application.ApplicationDeployment.CurrentDeployment.CurrentVersion.ToString
         Else
-            strTemp = Application.ProductVersion.ToString
+            strTemp = Application.ProductVersion
         End If
 
         MsgBox("WinScribe " & strTemp & vbCrLf & "Copyright " & Chr(169) & " 2020 Jane Doe" & vbCrLf & "jdoe@jdoe.example" & vbCrLf & "All Rights Reserved" & vbCrLf & vbCrLf & "For support, see Help | Support", vbInformation + vbOKOnly)
