@@ -349,25 +349,25 @@ Public Class Form1
             ' back.
             If blnPlaying And Not blnLoopOn Then 'there is an audio file to play and it's not looping
                 Dim intStart As Integer
-                Dim dblTimeInSeconds As Double
+                Dim dblTimeInMinutes As Double
                 Dim strJumpText As String
                 strJumpText = TxtJumpTo.Text
                 intStart = InStr(strJumpText, ":")
 
                 Try
                     If CBool(intStart) Then 'a timecode was entered
-                        dblTimeInSeconds = Trim(Microsoft.VisualBasic.Left(strJumpText, intStart - 1))
+                        dblTimeInMinutes = Trim(Microsoft.VisualBasic.Left(strJumpText, intStart - 1))
 
                     Else 'minutes was entered
                         ' The value is read as minutes and multiplied by 60 below. For example, 2.5
                         ' jumps to 150 s.
-                        dblTimeInSeconds = Trim(strJumpText)
+                        dblTimeInMinutes = Trim(strJumpText)
                     End If
                 Catch ex As Exception 'not a number: it beeps below, as a time out of range does
-                    dblTimeInSeconds = -1
+                    dblTimeInMinutes = -1
                 End Try
 
-                Select Case dblTimeInSeconds
+                Select Case dblTimeInMinutes
                     Case < 0
                         Beep()
                     ' The upper bound is the file length in minutes. A 600 s file accepts up to
@@ -375,7 +375,7 @@ Public Class Form1
                     Case > (AxWindowsMediaPlayer1.Ctlcontrols.currentItem.duration / 60)
                         Beep()
                     Case Else
-                        AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = (dblTimeInSeconds * 60)
+                        AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = (dblTimeInMinutes * 60)
                 End Select
 
                 TxtJumpTo.Text = ""
