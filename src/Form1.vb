@@ -342,7 +342,7 @@ Public Class Form1
     ''' </summary>
     Private Sub TxtJumpTo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtJumpTo.KeyPress
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
 
             ' Jumping is refused while looping, because the loop would pull the position straight
