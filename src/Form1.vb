@@ -90,7 +90,7 @@ Public Class Form1
         OpenAudioFile()
     End Sub
 
-    'Save As
+    'Save
     Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveToolStripMenuItem.Click
         SaveTranscriptFile()
     End Sub
@@ -204,7 +204,7 @@ Public Class Form1
         System.Diagnostics.Process.Start("mailto:jdoe@jdoe.example?subject=WinScribe%20Support%20Request")
     End Sub
 
-    'Help->Visit hte website
+    'Help->Visit the website
     Private Sub VisitWebsiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VisitWebsiteToolStripMenuItem.Click
         System.Diagnostics.Process.Start("https://www.jdoe.example")
     End Sub
